@@ -62,6 +62,7 @@ Module layertrial
     End Function
 
     Public Function two_getcurrentday()
+        Return pinTRIAL.getdayresult()
     End Function
 
 End Module
