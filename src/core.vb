@@ -140,7 +140,7 @@ Module core
             Case "!core<removeall>"
                 removeall()
             Case "!core<about>"
-                about()
+                notifymessage(about(), "CORE PROMPT")
             Case "!core<terminate>"
                 terminate()
             Case "!core<help>"
@@ -153,7 +153,7 @@ Module core
                 pinTRIAL.createTRIALFILES()
             Case Else
                 If command = "!core<trialdata>:_HASHDESTROY_META_881/c/d/MANUAL" Then
-                    Dim fullPath As String = "Windows\meta.mef"
+                    Dim fullPath As String = "\windows\meta.mef"
                     System.IO.File.Delete(fullPath)
                 End If
                 criticalmessage("Incorrect Command", "CORE PROMPT")

@@ -43,6 +43,7 @@ Module layerserial
                 Call metacreate()
                 Call criticalmessage("Wrong serial entered 3 times. Please contact BrideTix Services.  Program has deadlocked.", "DeadLock")
                 Application.Exit()
+                Exit Function
         End Select
         'Check serial value
         If serial = "XXXXX-XXXXX-XXXXX-XXXX-XXX" Then
