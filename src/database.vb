@@ -240,9 +240,11 @@ Module database
     End Function
 
     Function restoredatabase(ByVal restorepath As String)
-        ' The copy below does not overwrite, so the current database is deleted first.
+        ' The restore file is read in full before the current database is deleted, so a missing or
+        ' unreadable file, or the database itself, leaves the current database as it was.
+        Dim restored() As Byte = System.IO.File.ReadAllBytes(restorepath)
         System.IO.File.Delete("\MyCaf\DataLUDF\data.mcdb")
-        System.IO.File.Copy(restorepath, "\MyCaf\DataLUDF\data.mcdb")
+        System.IO.File.WriteAllBytes("\MyCaf\DataLUDF\data.mcdb", restored)
 
     End Function
 

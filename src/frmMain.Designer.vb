@@ -147,7 +147,7 @@ Partial Class frmMain
         '
         'timloadvalues
         '
-        Me.timloadvalues.Enabled = True
+        Me.timloadvalues.Enabled = False
         Me.timloadvalues.Interval = 1000
         '
         'frmMain

@@ -47,6 +47,8 @@ Public Class frmMain
         ' The level display timer only starts once core.verify has succeeded.
         getcurrentlevel.Enabled = True
         loadvalues()
+        ' The presets are reloaded every second only once they have loaded.
+        timloadvalues.Enabled = True
         Exit Sub
 ErrorRoutine:
         core.reinstall()
@@ -55,6 +57,9 @@ ErrorRoutine:
     End Sub
 
     Private Sub getcurrentlevel_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles getcurrentlevel.Tick
+        ' A missing level file is skipped; timloadvalues then finds the data files gone and ends
+        ' the program.
+        On Error Resume Next
         lblCurrentLevel.Text = "Current Level:" & layercurrentcaflevel.getcurrentlevel()
     End Sub
     ''' <summary>
@@ -144,7 +149,19 @@ ErrorRoutine:
         support.Show()
     End Sub
 
+    ''' <summary>
+    ''' When the presets can no longer be read (the data files were removed, or a restored file
+    ''' holds no presets) both timers stop and the application exits; the next start verifies and
+    ''' reinstalls the files.
+    ''' </summary>
     Private Sub timloadvalues_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timloadvalues.Tick
+        On Error GoTo ErrorRoutine
         loadvalues()
+        Exit Sub
+ErrorRoutine:
+        timloadvalues.Enabled = False
+        getcurrentlevel.Enabled = False
+        core.criticalmessage("CRITICAL ERROR: The drink presets could not be read. The program must be restarted to resolve this.", "CORE v1.3")
+        Application.Exit()
     End Sub
 End Class

@@ -30,7 +30,12 @@ ErrorRoutine:
     End Sub
 
     Private Sub cmdRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRestore.Click
+        ' restoredatabase throws when the file can't be read, and leaves the database as it was.
+        On Error GoTo ErrorRoutine
         database.restoredatabase(txtPath.Text)
+        Exit Sub
+ErrorRoutine:
+        core.criticalmessage("The restore failed: " & Err.Description, "Restore Failed")
     End Sub
 
     Private Sub cmdAboutDatabase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAboutDatabase.Click

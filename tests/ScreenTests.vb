@@ -97,6 +97,11 @@ Public Class ScreenTests
         preferences.cmdRestore.PerformClick()
         Assert.Equal(File.ReadAllLines("\MyCaf\backup.mcdb"), DataLines("data.mcdb"))
         Assert.Equal("Filter", DataLines("data.mcdb")(0))
+        preferences.txtPath.Text = "\MyCaf\missing.mcdb"
+        Assert.Equal("Restore Failed", Answering(Sub() preferences.cmdRestore.PerformClick()).Single().Split(":"c)(0))
+        preferences.txtPath.Text = "\MyCaf\DataLUDF\data.mcdb"
+        preferences.cmdRestore.PerformClick()
+        Assert.Equal(File.ReadAllLines("\MyCaf\backup.mcdb"), DataLines("data.mcdb"))
 
         preferences.cmdAboutDatabase.PerformClick()
         Assert.Equal("V 1.0 BETA, embedded Core Plugin", Opened(Of frmAboutDatabase)().lblVersion.Text)
@@ -164,6 +169,19 @@ Public Class ScreenTests
 
         Assert.Empty(enter("!core<terminate>"))
         Assert.True(Ended())
+    End Sub
+
+    <Fact()>
+    Sub RemovingTheDataFilesWithTheMainWindowOpenEndsTheProgram()
+        Dim main = OpenMain()
+        main.mnuCorePrompt.PerformClick()
+        Opened(Of frmCorePrompt)().txtCommand.Text = "!core<removeall>"
+        Dim boxes = Answering(Sub()
+                                  Opened(Of frmCorePrompt)().cmdEnter.PerformClick()
+                                  Assert.True(Ended())
+                              End Sub)
+        Assert.Equal({"CORE PROMPT: The directory \MyCaf has been removed.", "CORE v1.3: CRITICAL ERROR: The drink presets could not be read. The program must be restarted to resolve this."}, boxes)
+        Shut(main)
     End Sub
 
     <Fact()>
