@@ -117,20 +117,19 @@ Module core
 
     Function criticalmessage(ByVal message As String, ByVal title As String)
         On Error Resume Next
-        ' 16 shows the critical icon with only an OK button.
-        MsgBox(message, 16 Or 0, title)
+        MsgBox(message, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, title)
     End Function
 
     Function notifymessage(ByVal message As String, ByVal title As String)
         On Error Resume Next
-        MsgBox(message, 64 Or 0, title)
+        MsgBox(message, MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, title)
     End Function
 
     Function messageyesno(ByVal message As String, ByVal title As String)
         On Error Resume Next
         Dim result As String
-        ' 32 Or 4 gives a question icon with Yes/No buttons. Yes comes back as "6" and No as "7".
-        result = MsgBox(message, 32 Or 4, title)
+        ' Yes comes back as "6" and No as "7".
+        result = MsgBox(message, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, title)
         messageyesno = result
     End Function
 
