@@ -104,8 +104,8 @@ ErrorRoutine:
     End Sub
 
     Private Sub cmdCustomInput_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCustomInput.Click
-        Dim customcentral As New frmCustomInput
-        customcentral.Show()
+        Dim custominput As New frmCustomInput
+        custominput.Show()
     End Sub
 
     Private Sub pbEndDay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbEndDay.Click
@@ -117,8 +117,8 @@ ErrorRoutine:
     End Sub
 
     Private Sub pbCurrentDat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbCurrentDat.Click
-        Dim currendat As New frmCurrentData
-        currendat.Show()
+        Dim currentdata As New frmCurrentData
+        currentdata.Show()
     End Sub
 
     Private Sub lnkSupport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

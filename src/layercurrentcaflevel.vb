@@ -15,11 +15,11 @@ Module layercurrentcaflevel
         tr.Close()
         Return output
     End Function
-    Public Function addcurrentlevel(ByVal currentlevel As Integer)
+    Public Function addcurrentlevel(ByVal amount As Integer)
         Dim newcaffeinelevel As Integer
         ' The stored text is converted to a number before adding. Example: 120 stored plus 80
         ' gives 200. A line that is not a number makes this fail.
-        newcaffeinelevel = getcurrentlevel() + currentlevel
+        newcaffeinelevel = getcurrentlevel() + amount
         Dim sw As System.IO.StreamWriter
         ' Replaces the file, so it keeps only the new total.
         sw = System.IO.File.CreateText("\MyCaf\DataLUDF\currentlevel.ludf")

@@ -16,10 +16,10 @@ Module layerhistory
         System.IO.Directory.CreateDirectory("\MyCaf\History\" & currentmonth)
         ' Example: on 7 March the log goes to \MyCaf\History\3\3 7.txt, and a second save that day
         ' replaces it.
-        Dim fullPathTextStuff As String = "\MyCaf\History\" & currentmonth & "\" & currentmonth & " " & currentday & ".txt"
+        Dim historyfile As String = "\MyCaf\History\" & currentmonth & "\" & currentmonth & " " & currentday & ".txt"
         Dim sw as System.IO.StreamWriter
         'Removes old file and creates new one
-        sw = System.IO.File.CreateText(fullPathTextStuff)
+        sw = System.IO.File.CreateText(historyfile)
         sw.Write(result)
         sw.Close()
         'Resets amount and total
